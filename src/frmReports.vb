@@ -35,12 +35,10 @@ Public Class frmReports
         'load the report 
         If mintSelectedReport = 0 Then
             'show hunters by date report
-            crvTurkeys.ReportSource = _
-                "C:\Documents and Settings\ReportUser\Desktop\Ch10TurkeyReport\Hunts.rpt"
+            crvTurkeys.ReportSource = New CachedHunts
         ElseIf mintSelectedReport = 1 Then
             'show license fees report
-            crvTurkeys.ReportSource = _
-                "C:\Documents and Settings\ReportUser\Desktop\Ch10TurkeyReport\LicenseFees.rpt"
+            crvTurkeys.ReportSource = New CachedLicenseFees
         End If
     End Sub
 
