@@ -35,6 +35,9 @@ Public Class frmHunts
 
         ' Displays the license fees report.
         frmReport.ShowDialog()
+
+        'A closed dialog is only hidden, so release its window and viewer.
+        frmReport.Dispose()
     End Sub
 
     ''' <summary>
@@ -50,6 +53,9 @@ Public Class frmHunts
 
         'Displays the hunts by date report.
         frmReport.ShowDialog()
+
+        'A closed dialog is only hidden, so release its window and viewer.
+        frmReport.Dispose()
     End Sub
 
 End Class

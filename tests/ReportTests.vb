@@ -28,11 +28,18 @@ Public Class ReportTests
         Return seen
     End Function
 
-    ' Clicks a menu button and returns what the report window's viewer showed.
+    ' Clicks a menu button and returns what the report window's viewer showed, once the closed
+    ' window is disposed.
     Private Shared Function ReportFromMenu(ByVal button As String) As String
         Using menu As New frmHunts
             menu.Show()
-            Return ClosedWhileOpen(Of frmReports)(Function(f) f.Controls("crvTurkeys").Text, Sub() CType(menu.Controls(button), Button).PerformClick())
+            Dim window As frmReports = Nothing
+            Dim shown = ClosedWhileOpen(Of frmReports)(Function(f)
+                                                           window = f
+                                                           Return f.Controls("crvTurkeys").Text
+                                                       End Function, Sub() CType(menu.Controls(button), Button).PerformClick())
+            Assert.True(window.IsDisposed, "the closed report window is not disposed")
+            Return shown
         End Using
     End Function
 
