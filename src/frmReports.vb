@@ -12,8 +12,8 @@ Public Class frmReports
     End Sub
 
     ''' <summary>
-    ''' The Load handler compares raw integers, so HuntsByDate must stay 0 and LicenseFees 1.
-    ''' Reordering these members swaps which report opens.
+    ''' Callers may pass raw integers, and an unset SelectedReport is 0, so HuntsByDate must stay 0
+    ''' and LicenseFees 1. Reordering these members swaps which report opens.
     ''' </summary>
     Enum ReportType As Integer
         HuntsByDate
@@ -33,10 +33,10 @@ Public Class frmReports
 
     Private Sub frmReports_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'load the report 
-        If mintSelectedReport = 0 Then
+        If mintSelectedReport = ReportType.HuntsByDate Then
             'show hunters by date report
             crvTurkeys.ReportSource = New CachedHunts
-        ElseIf mintSelectedReport = 1 Then
+        ElseIf mintSelectedReport = ReportType.LicenseFees Then
             'show license fees report
             crvTurkeys.ReportSource = New CachedLicenseFees
         End If
