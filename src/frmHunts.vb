@@ -31,7 +31,7 @@ Public Class frmHunts
         Dim frmReport As New frmReports
 
         'Sets up my variable to display the proper report.
-        frmReport.SelectedReport = CType(frmReports.ReportType.LicenseFees, Integer)
+        frmReport.SelectedReport = frmReports.ReportType.LicenseFees
 
         ' Displays the license fees report.
         frmReport.ShowDialog()
@@ -49,7 +49,7 @@ Public Class frmHunts
         Dim frmReport As New frmReports
 
         'Sets up my variable to display the proper report.
-        frmReport.SelectedReport = CType(frmReports.ReportType.HuntsByDate, Integer)
+        frmReport.SelectedReport = frmReports.ReportType.HuntsByDate
 
         'Displays the hunts by date report.
         frmReport.ShowDialog()
