@@ -31,9 +31,7 @@ Public Class CachedLicenseFees
 
     Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.Shared.RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
         REM Returning Nothing means the default cache key will be used.
-        Dim key As String
-        key = Nothing
-        Return key
+        Return Nothing
     End Function
 
     REM These properties control how the report is cached and
